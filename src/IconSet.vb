@@ -141,7 +141,7 @@ Public Class IconSet
     ''' <summary>
     ''' Appends one icon per call, so each call's position becomes its image index, as the trailing
     ''' numbers record. Inserting or moving a line shifts every later index. IL is not cleared
-    ''' first, so a second call appends after the 91 images already added. Returns no value.
+    ''' first, so a second call appends after the 92 images already added. Returns no value.
     ''' </summary>
     Function fillImageList(ByRef IL As System.Windows.Forms.ImageList)
         ' *** fill the Imagelist with icons ***
@@ -223,20 +223,21 @@ Public Class IconSet
         IL.Images.Add(getIcon("ICO_FOLDERLINK"))  '074
         IL.Images.Add(getIcon("ICO_POWERPOINT"))  '075
         IL.Images.Add(getIcon("ICO_WORD"))  '076
-        IL.Images.Add(getIcon("ICO_IMAGE"))  '077
-        IL.Images.Add(getIcon("ICO_PDF"))  '078
-        IL.Images.Add(getIcon("ICO_MOVIE"))  '079
-        IL.Images.Add(getIcon("ICO_TEXT"))  '080
-        IL.Images.Add(getIcon("ICO_WMP"))  '081
-        IL.Images.Add(getIcon("ICO_CONTACT"))  '082
-        IL.Images.Add(getIcon("ICO_SUM"))  '083
-        IL.Images.Add(getIcon("ICO_FILTER"))  '084
-        IL.Images.Add(getIcon("ICO_FILTERMANAGER"))  '085
-        IL.Images.Add(getIcon("ICO_FILTERNONE"))  '086
-        IL.Images.Add(getIcon("ICO_FILTERQUICK"))  '087
-        IL.Images.Add(getIcon("ICO_INFO"))  '088
-        IL.Images.Add(getIcon("ICO_PIN"))  '089
-        IL.Images.Add(getIcon("ICO_PIN_NO"))  '090
+        IL.Images.Add(getIcon("ICO_URL"))  '077
+        IL.Images.Add(getIcon("ICO_IMAGE"))  '078
+        IL.Images.Add(getIcon("ICO_PDF"))  '079
+        IL.Images.Add(getIcon("ICO_MOVIE"))  '080
+        IL.Images.Add(getIcon("ICO_TEXT"))  '081
+        IL.Images.Add(getIcon("ICO_WMP"))  '082
+        IL.Images.Add(getIcon("ICO_CONTACT"))  '083
+        IL.Images.Add(getIcon("ICO_SUM"))  '084
+        IL.Images.Add(getIcon("ICO_FILTER"))  '085
+        IL.Images.Add(getIcon("ICO_FILTERMANAGER"))  '086
+        IL.Images.Add(getIcon("ICO_FILTERNONE"))  '087
+        IL.Images.Add(getIcon("ICO_FILTERQUICK"))  '088
+        IL.Images.Add(getIcon("ICO_INFO"))  '089
+        IL.Images.Add(getIcon("ICO_PIN"))  '090
+        IL.Images.Add(getIcon("ICO_PIN_NO"))  '091
 
     End Function
 End Class
